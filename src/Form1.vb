@@ -48,6 +48,7 @@ Public Class Form1
             TimeMenuItem(1).Checked = False
             SettingsCLS.Instance.PopupTime = CInt(TimeMenuItem(0).Tag)
         Else
+            StartPosition = FormStartPosition.Manual
             Me.Top = SettingsCLS.Instance.Top
             Me.Left = SettingsCLS.Instance.Left
             Me.Width = SettingsCLS.Instance.Width

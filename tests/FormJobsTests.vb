@@ -1,0 +1,161 @@
+Imports honyaku_man
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives Form1 and its dialogs through their default instances, as the program does. Each test
+''' keeps the settings file in a folder of its own.
+''' </summary>
+Public Class FormJobsTests
+    Implements IDisposable
+
+    ReadOnly _configDir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _configDir)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Dim forms = Global.honyaku_man.My.MyProject.Forms
+        forms.Form1 = Nothing
+        forms.Dialog1 = Nothing
+        forms.Dialog2 = Nothing
+        forms.AboutBox1 = Nothing
+        If Directory.Exists(_configDir) Then Directory.Delete(_configDir, True)
+    End Sub
+
+    Friend Shared Function StartForm1() As Form1
+        Dim f = Global.honyaku_man.My.MyProject.Forms.Form1
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Start_WithoutSettingsFile_TakesDefaults()
+        Dim f = StartForm1()
+        Assert.Equal("翻訳man Ver2.09", f.Text)
+        Assert.True(f.ToolStripMenuItem3.Checked)
+        Assert.False(f.ToolStripMenuItem1.Checked Or f.ToolStripMenuItem5.Checked)
+        Assert.Equal(12.0F, f.TextBox2.Font.Size)
+        Assert.True(f.PopupTimeToolStripMenuItem1.Checked)
+        Assert.False(f.PopupTimeToolStripMenuItem2.Checked)
+        Assert.Equal(5, SettingsCLS.Instance.PopupTime)
+    End Sub
+
+    <Fact>
+    Public Sub Settings_SavedOnClose_RestoredAtNextStart()
+        Dim f = StartForm1()
+        f.ToolStripMenuItem5.PerformClick()
+        f.PopupTimeToolStripMenuItem2.PerformClick()
+        f.SetBounds(40, 50, 600, 400)
+        f.Close()
+        Assert.True(File.Exists(Path.Combine(_configDir, "honyakuman.dat")))
+
+        f = StartForm1()
+        Assert.Equal(New Drawing.Rectangle(40, 50, 600, 400), f.Bounds)
+        Assert.True(f.ToolStripMenuItem5.Checked)
+        Assert.False(f.ToolStripMenuItem3.Checked)
+        Assert.Equal(16.0F, f.TextBox1.Font.Size)
+        Assert.True(f.PopupTimeToolStripMenuItem2.Checked)
+        Assert.False(f.PopupTimeToolStripMenuItem1.Checked)
+        Assert.Equal(10, SettingsCLS.Instance.PopupTime)
+    End Sub
+
+    <Fact>
+    Public Sub FontSize_ChecksOneItem_AndSizesBothBoxes()
+        Dim f = StartForm1()
+        f.ToolStripMenuItem2.PerformClick()
+        Assert.True(f.ToolStripMenuItem2.Checked)
+        Assert.False(f.ToolStripMenuItem3.Checked)
+        Assert.Equal(10.0F, f.TextBox1.Font.Size)
+        Assert.Equal(10.0F, f.TextBox2.Font.Size)
+        Assert.Equal(10, SettingsCLS.Instance.FontSize)
+    End Sub
+
+    <Fact>
+    Public Sub AlwaysOnTop_Toggles_AndComesBackAfterProxyDialog()
+        Dim f = StartForm1()
+        f.常に手前に表示するToolStripMenuItem.PerformClick()
+        Assert.True(f.常に手前に表示するToolStripMenuItem.Checked)
+        Assert.True(f.TopMost)
+
+        Dim dialog = Global.honyaku_man.My.MyProject.Forms.Dialog1
+        Dim topMostWhileOpen As Boolean = True
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            topMostWhileOpen = f.TopMost
+                                            dialog.Cancel_Button.PerformClick()
+                                        End Sub))
+        f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
+        Assert.False(topMostWhileOpen)
+        Assert.True(f.TopMost)
+
+        f.常に手前に表示するToolStripMenuItem.PerformClick()
+        Assert.False(f.常に手前に表示するToolStripMenuItem.Checked)
+        Assert.False(f.TopMost)
+    End Sub
+
+    <Fact>
+    Public Sub Clear_EmptiesBothBoxes_AndTheClipboardInClipboardMode()
+        Dim f = StartForm1()
+        f.ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.PerformClick()
+        Clipboard.SetText("copied")
+        f.TextBox1.Text = "copied"
+        f.TextBox2.Text = "result"
+        f.ｸﾘｱToolStripMenuItem.PerformClick()
+        Assert.Equal("", f.TextBox1.Text)
+        Assert.Equal("", f.TextBox2.Text)
+        Assert.Equal("", Clipboard.GetText())
+    End Sub
+
+    <Fact>
+    Public Sub ProxyDialog_OkSavesTheFields_CancelKeepsTheOldOnes()
+        Dim f = StartForm1()
+        Dim dialog = Global.honyaku_man.My.MyProject.Forms.Dialog1
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            dialog.ProxyUse.Checked = True
+                                            dialog.ProxyAddr.Text = "proxy.test"
+                                            dialog.ProxyPort.Text = "3128"
+                                            dialog.ProxyUserID.Text = "alice"
+                                            dialog.ProxyPassword.Text = "secret"
+                                            dialog.OK_Button.PerformClick()
+                                        End Sub))
+        f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
+        Assert.True(SettingsCLS.Instance.ProxyUse)
+        Assert.Equal("proxy.test", SettingsCLS.Instance.ProxyAddr)
+        Assert.Equal("3128", SettingsCLS.Instance.ProxyPort)
+        Assert.Equal("alice", SettingsCLS.Instance.ProxyUserID)
+        Assert.Equal("secret", SettingsCLS.Instance.ProxyPassword)
+
+        Dim shownUser As String = Nothing
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            shownUser = dialog.ProxyUserID.Text
+                                            dialog.ProxyAddr.Text = "other.test"
+                                            dialog.ProxyUse.Checked = False
+                                            dialog.Cancel_Button.PerformClick()
+                                        End Sub))
+        f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
+        Assert.Equal("alice", shownUser)
+        Assert.True(SettingsCLS.Instance.ProxyUse)
+        Assert.Equal("proxy.test", SettingsCLS.Instance.ProxyAddr)
+    End Sub
+
+    <Fact>
+    Public Sub AboutAndDonationwareDialogs_ShowTheirText_AndCloseWithOk()
+        Dim f = StartForm1()
+        Dim forms = Global.honyaku_man.My.MyProject.Forms
+        Dim aboutText As String = Nothing, noteText As String = Nothing
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            aboutText = forms.AboutBox1.Label1.Text
+                                            forms.AboutBox1.OK_Button.PerformClick()
+                                        End Sub))
+        f.翻訳manについてToolStripMenuItem.PerformClick()
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            noteText = forms.Dialog2.Label1.Text
+                                            forms.Dialog2.OK_Button.PerformClick()
+                                        End Sub))
+        f.カンパウェアToolStripMenuItem.PerformClick()
+        Assert.Contains(f.Text, aboutText)
+        Assert.Contains("カンパウェア", noteText)
+        Assert.False(forms.AboutBox1.Visible Or forms.Dialog2.Visible)
+    End Sub
+End Class
