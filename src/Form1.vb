@@ -89,7 +89,7 @@ Public Class Form1
             '// クリップボードが、空の場合,既に前回と同じクリップボード内容の場合は終了
             '//
             If ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.Checked Then
-                Dim uOldWord As String = Clipboard.GetText(TextDataFormat.Text)
+                Dim uOldWord As String = Clipboard.GetText(TextDataFormat.UnicodeText)
                 If Len(uOldWord) = 0 Then Exit Sub
                 If StrComp(TextBox1.Text, uOldWord, CompareMethod.Text) = 0 Then Exit Sub
                 TextBox1.Text = uOldWord
@@ -129,7 +129,7 @@ Public Class Form1
 
             '重要 TLS1.1以上を許可する(Winsock error対策)
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-            Dim uReq As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create("https://translate.weblio.jp/"), Net.HttpWebRequest)
+            Dim uReq As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(If(Environment.GetEnvironmentVariable("TRANSLATE_URL"), "https://translate.weblio.jp/")), Net.HttpWebRequest)
 
             If SettingsCLS.Instance.ProxyUse Then
                 Dim uWebProxy As New Net.WebProxy("http://" & SettingsCLS.Instance.ProxyAddr & ":" & SettingsCLS.Instance.ProxyPort)

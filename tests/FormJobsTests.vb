@@ -1,34 +1,7 @@
 Imports honyaku_man
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
-''' <summary>
-''' Drives Form1 and its dialogs through their default instances, as the program does. Each test
-''' keeps the settings file in a folder of its own.
-''' </summary>
 Public Class FormJobsTests
-    Implements IDisposable
-
-    ReadOnly _configDir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-
-    Public Sub New()
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _configDir)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Dim forms = Global.honyaku_man.My.MyProject.Forms
-        forms.Form1 = Nothing
-        forms.Dialog1 = Nothing
-        forms.Dialog2 = Nothing
-        forms.AboutBox1 = Nothing
-        If Directory.Exists(_configDir) Then Directory.Delete(_configDir, True)
-    End Sub
-
-    Friend Shared Function StartForm1() As Form1
-        Dim f = Global.honyaku_man.My.MyProject.Forms.Form1
-        f.Show()
-        Return f
-    End Function
+    Inherits FormTestBase
 
     <Fact>
     Public Sub Start_WithoutSettingsFile_TakesDefaults()
@@ -49,7 +22,7 @@ Public Class FormJobsTests
         f.PopupTimeToolStripMenuItem2.PerformClick()
         f.SetBounds(40, 50, 600, 400)
         f.Close()
-        Assert.True(File.Exists(Path.Combine(_configDir, "honyakuman.dat")))
+        Assert.True(File.Exists(Path.Combine(ConfigDir, "honyakuman.dat")))
 
         f = StartForm1()
         Assert.Equal(New Drawing.Rectangle(40, 50, 600, 400), f.Bounds)
