@@ -168,12 +168,12 @@ Public Class Form1
                 uStr = Replace(uStr, "&#010;", vbCrLf)
                 TextBox2.Text = uStr
                 ' When the form is hidden in the tray, the result pops up and Timer2 hides it
-                ' again. Me.Tag is in seconds, so "5" gives 5000 ms.
+                ' again after the popup time chosen in the menu, in seconds.
                 If Me.Visible = False Then
                     Me.TopMost = Me.TopMost
                     Me.Visible = True
                     Me.WindowState = FormWindowState.Normal
-                    Timer2.Interval = CInt(Me.Tag * 1000)
+                    Timer2.Interval = SettingsCLS.Instance.PopupTime * 1000
                     Timer2.Start()
                 End If
             End If
@@ -199,9 +199,9 @@ Public Class Form1
         AboutBox1.ShowDialog()
     End Sub
     Private Sub NotifyIcon1_Click(sender As Object, e As EventArgs) Handles NotifyIcon1.Click
-        NotifyIcon1.Visible = False
         Me.Visible = True
         Me.WindowState = FormWindowState.Normal
+        NotifyIcon1.Visible = False
         Me.Activate()
     End Sub
     Private Sub Form1_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
@@ -212,7 +212,9 @@ Public Class Form1
         TextBox2.Height = CInt(uH / 2 - 5)
         TextBox2.Top = TextBox1.Top + TextBox1.Height + 2
         ' Minimizing hides the window behind the tray icon, and NotifyIcon1_Click brings it back.
-        If Me.WindowState = FormWindowState.Minimized Then
+        ' While the icon shows, the window is being brought back from the tray (under Mono it
+        ' still reads as minimized then), so it is not hidden again.
+        If Me.WindowState = FormWindowState.Minimized And Not NotifyIcon1.Visible Then
             NotifyIcon1.Text = "翻訳man Ver2.09"
             NotifyIcon1.Visible = True
             Me.Visible = False

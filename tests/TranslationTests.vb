@@ -69,4 +69,27 @@ Public Class TranslationTests
         Assert.Equal("良い 犬", f.TextBox2.Text)
         Assert.True(Pump(5, Function() Seen("EJ ""good dog"" proxy user: alice") = 1))
     End Sub
+
+    <Fact>
+    Public Sub Tray_MinimisingHides_IconBringsBack_TranslationPopsUpForThePopupTime()
+        Dim f = StartForm1()
+        f.PopupTimeToolStripMenuItem2.PerformClick()
+        f.WindowState = FormWindowState.Minimized
+        Assert.True(Pump(5, Function() Not f.Visible))
+        Assert.True(f.NotifyIcon1.Visible)
+        Dim click = GetType(NotifyIcon).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        click.Invoke(f.NotifyIcon1, {EventArgs.Empty})
+        Assert.True(Pump(5, Function() f.Visible And f.WindowState = FormWindowState.Normal))
+
+        Clipboard.Clear()
+        f.ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.PerformClick()
+        f.WindowState = FormWindowState.Minimized
+        Assert.True(Pump(5, Function() Not f.Visible))
+        Clipboard.SetText("hello")
+        Assert.True(Pump(10, Function() f.Visible))
+        Assert.Equal("こんにちは", f.TextBox2.Text)
+        Assert.True(f.Timer2.Enabled)
+        Assert.Equal(10000, f.Timer2.Interval)
+        Assert.True(Pump(12, Function() Not f.Visible))
+    End Sub
 End Class
