@@ -46,7 +46,7 @@ Public Class FormJobsTests
     End Sub
 
     <Fact>
-    Public Sub AlwaysOnTop_Toggles_AndComesBackAfterProxyDialog()
+    Public Sub AlwaysOnTop_Toggles_AndComesBackAfterDialogsClose()
         Dim f = StartForm1()
         f.常に手前に表示するToolStripMenuItem.PerformClick()
         Assert.True(f.常に手前に表示するToolStripMenuItem.Checked)
@@ -61,6 +61,11 @@ Public Class FormJobsTests
         f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
         Assert.False(topMostWhileOpen)
         Assert.True(f.TopMost)
+
+        Dim about = Global.honyaku_man.My.MyProject.Forms.AboutBox1
+        f.BeginInvoke(New MethodInvoker(Sub() about.OK_Button.PerformClick()))
+        f.翻訳manについてToolStripMenuItem.PerformClick()
+        Assert.True(Pump(5, Function() f.TopMost))
 
         f.常に手前に表示するToolStripMenuItem.PerformClick()
         Assert.False(f.常に手前に表示するToolStripMenuItem.Checked)
