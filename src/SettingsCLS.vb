@@ -30,17 +30,19 @@ Public Class SettingsCLS
     End Function
 
     Public Shared Sub SaveToBinaryFile()
-        Directory.CreateDirectory(Path.GetDirectoryName(FilePath()))
-        Using uFs As New FileStream(FilePath(), FileMode.Create)
+        Dim uPath As String = FilePath()
+        Directory.CreateDirectory(Path.GetDirectoryName(uPath))
+        Using uFs As New FileStream(uPath, FileMode.Create)
             Call New BinaryFormatter().Serialize(uFs, Instance)
         End Using
     End Sub
 
     '// ファイルが無い場合は、初期値のまま (Width,Heightが0)
     Public Shared Sub LoadFromBinaryFile()
+        Dim uPath As String = FilePath()
         Instance = New SettingsCLS
-        If Not File.Exists(FilePath()) Then Exit Sub
-        Using uFs As New FileStream(FilePath(), FileMode.Open)
+        If Not File.Exists(uPath) Then Exit Sub
+        Using uFs As New FileStream(uPath, FileMode.Open)
             Instance = DirectCast(New BinaryFormatter().Deserialize(uFs), SettingsCLS)
         End Using
     End Sub

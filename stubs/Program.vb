@@ -11,6 +11,7 @@ Imports System.Net.Sockets
 Module Program
     ReadOnly ToJapanese As New Dictionary(Of String, String)
     ReadOnly ToEnglish As New Dictionary(Of String, String)
+    Dim JapaneseLongestFirst As List(Of String)
 
     Sub Main(args As String())
         For Each line In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "words.txt"))
@@ -18,6 +19,7 @@ Module Program
             If Not ToJapanese.ContainsKey(pair(0)) Then ToJapanese.Add(pair(0), pair(1))
             If Not ToEnglish.ContainsKey(pair(1)) Then ToEnglish.Add(pair(1), pair(0))
         Next
+        JapaneseLongestFirst = ToEnglish.Keys.OrderByDescending(Function(k) k.Length).ToList()
         Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(0)))
         listener.Start()
         Console.WriteLine("listening on 127.0.0.1:" & args(0))
@@ -90,12 +92,11 @@ Module Program
     End Function
 
     Function JapaneseToEnglish(line As String) As String
-        Dim keys = ToEnglish.Keys.OrderByDescending(Function(k) k.Length).ToList()
         Dim words As New List(Of String)
         Dim unknown As New StringBuilder
         Dim i = 0
         While i < line.Length
-            Dim key = keys.FirstOrDefault(Function(k) String.CompareOrdinal(line, i, k, 0, k.Length) = 0)
+            Dim key = JapaneseLongestFirst.FirstOrDefault(Function(k) String.CompareOrdinal(line, i, k, 0, k.Length) = 0)
             If key Is Nothing Then
                 unknown.Append(line(i))
                 i += 1

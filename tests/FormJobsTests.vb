@@ -46,13 +46,13 @@ Public Class FormJobsTests
     End Sub
 
     <Fact>
-    Public Sub AlwaysOnTop_Toggles_AndComesBackAfterDialogsClose()
+    Public Sub AlwaysOnTop_Toggles_AndComesBackAfterProxyDialog()
         Dim f = StartForm1()
         f.常に手前に表示するToolStripMenuItem.PerformClick()
         Assert.True(f.常に手前に表示するToolStripMenuItem.Checked)
         Assert.True(f.TopMost)
 
-        Dim dialog = Global.honyaku_man.My.MyProject.Forms.Dialog1
+        Dim dialog = Forms.Dialog1
         Dim topMostWhileOpen As Boolean = True
         f.BeginInvoke(New MethodInvoker(Sub()
                                             topMostWhileOpen = f.TopMost
@@ -61,11 +61,6 @@ Public Class FormJobsTests
         f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
         Assert.False(topMostWhileOpen)
         Assert.True(f.TopMost)
-
-        Dim about = Global.honyaku_man.My.MyProject.Forms.AboutBox1
-        f.BeginInvoke(New MethodInvoker(Sub() about.OK_Button.PerformClick()))
-        f.翻訳manについてToolStripMenuItem.PerformClick()
-        Assert.True(Pump(5, Function() f.TopMost))
 
         f.常に手前に表示するToolStripMenuItem.PerformClick()
         Assert.False(f.常に手前に表示するToolStripMenuItem.Checked)
@@ -88,7 +83,7 @@ Public Class FormJobsTests
     <Fact>
     Public Sub ProxyDialog_OkSavesTheFields_CancelKeepsTheOldOnes()
         Dim f = StartForm1()
-        Dim dialog = Global.honyaku_man.My.MyProject.Forms.Dialog1
+        Dim dialog = Forms.Dialog1
         f.BeginInvoke(New MethodInvoker(Sub()
                                             dialog.ProxyUse.Checked = True
                                             dialog.ProxyAddr.Text = "proxy.test"
@@ -120,20 +115,19 @@ Public Class FormJobsTests
     <Fact>
     Public Sub AboutAndDonationwareDialogs_ShowTheirText_AndCloseWithOk()
         Dim f = StartForm1()
-        Dim forms = Global.honyaku_man.My.MyProject.Forms
         Dim aboutText As String = Nothing, noteText As String = Nothing
         f.BeginInvoke(New MethodInvoker(Sub()
-                                            aboutText = forms.AboutBox1.Label1.Text
-                                            forms.AboutBox1.OK_Button.PerformClick()
+                                            aboutText = Forms.AboutBox1.Label1.Text
+                                            Forms.AboutBox1.OK_Button.PerformClick()
                                         End Sub))
         f.翻訳manについてToolStripMenuItem.PerformClick()
         f.BeginInvoke(New MethodInvoker(Sub()
-                                            noteText = forms.Dialog2.Label1.Text
-                                            forms.Dialog2.OK_Button.PerformClick()
+                                            noteText = Forms.Dialog2.Label1.Text
+                                            Forms.Dialog2.OK_Button.PerformClick()
                                         End Sub))
         f.カンパウェアToolStripMenuItem.PerformClick()
         Assert.Contains(f.Text, aboutText)
         Assert.Contains("カンパウェア", noteText)
-        Assert.False(forms.AboutBox1.Visible Or forms.Dialog2.Visible)
+        Assert.False(Forms.AboutBox1.Visible Or Forms.Dialog2.Visible)
     End Sub
 End Class

@@ -15,18 +15,24 @@ Public MustInherit Class FormTestBase
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", ConfigDir)
     End Sub
 
+    ''' <summary>The program's default form instances (My.Forms).</summary>
+    Friend Shared ReadOnly Property Forms As Global.honyaku_man.My.MyProject.MyForms
+        Get
+            Return Global.honyaku_man.My.MyProject.Forms
+        End Get
+    End Property
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        Dim forms = Global.honyaku_man.My.MyProject.Forms
-        forms.Form1 = Nothing
-        forms.Dialog1 = Nothing
-        forms.Dialog2 = Nothing
-        forms.AboutBox1 = Nothing
+        Forms.Form1 = Nothing
+        Forms.Dialog1 = Nothing
+        Forms.Dialog2 = Nothing
+        Forms.AboutBox1 = Nothing
         Environment.SetEnvironmentVariable("TRANSLATE_URL", Nothing)
         If Directory.Exists(ConfigDir) Then Directory.Delete(ConfigDir, True)
     End Sub
 
     Protected Shared Function StartForm1() As Form1
-        Dim f = Global.honyaku_man.My.MyProject.Forms.Form1
+        Dim f = Forms.Form1
         f.Show()
         Return f
     End Function

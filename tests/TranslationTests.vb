@@ -54,7 +54,7 @@ Public Class TranslationTests
     Public Sub Proxy_SavedByTheDialog_CarriesTheTranslation_WithItsUserID()
         Environment.SetEnvironmentVariable("TRANSLATE_URL", "http://translate.test/")
         Dim f = StartForm1()
-        Dim dialog = Global.honyaku_man.My.MyProject.Forms.Dialog1
+        Dim dialog = Forms.Dialog1
         f.BeginInvoke(New MethodInvoker(Sub()
                                             dialog.ProxyUse.Checked = True
                                             dialog.ProxyAddr.Text = "127.0.0.1"
