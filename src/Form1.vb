@@ -131,26 +131,32 @@ Public Class Form1
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             Dim uReq As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(If(Environment.GetEnvironmentVariable("TRANSLATE_URL"), "https://translate.weblio.jp/")), Net.HttpWebRequest)
 
-            If SettingsCLS.Instance.ProxyUse Then
-                Dim uWebProxy As New Net.WebProxy("http://" & SettingsCLS.Instance.ProxyAddr & ":" & SettingsCLS.Instance.ProxyPort)
-                uWebProxy.Credentials = New Net.NetworkCredential(SettingsCLS.Instance.ProxyUserID, SettingsCLS.Instance.ProxyPassword)
-                uReq.Proxy = uWebProxy
-            End If
-            uReq.Method = "POST"  'HTTP POST
-            uReq.ContentType = "application/x-www-form-urlencoded"
-            ' This must equal the byte count written to the request stream below.
-            uReq.ContentLength = CType(uPostDataBytes.Length, Long)
+            Dim uRes As String
+            Try
+                If SettingsCLS.Instance.ProxyUse Then
+                    Dim uWebProxy As New Net.WebProxy("http://" & SettingsCLS.Instance.ProxyAddr & ":" & SettingsCLS.Instance.ProxyPort)
+                    uWebProxy.Credentials = New Net.NetworkCredential(SettingsCLS.Instance.ProxyUserID, SettingsCLS.Instance.ProxyPassword)
+                    uReq.Proxy = uWebProxy
+                End If
+                uReq.Method = "POST"  'HTTP POST
+                uReq.ContentType = "application/x-www-form-urlencoded"
+                ' This must equal the byte count written to the request stream below.
+                uReq.ContentLength = CType(uPostDataBytes.Length, Long)
 
-            Dim uWebStream As Stream = uReq.GetRequestStream()
-            uWebStream.Write(uPostDataBytes, 0, uPostDataBytes.Length)
-            uWebStream.Close()
-            ' A network failure or an error status raises WebException here. This method does not
-            ' catch it, so it reaches the click or tick handler.
-            Dim uWebRes As Stream = uReq.GetResponse().GetResponseStream()
-            Dim uWebRdr As New System.IO.StreamReader(uWebRes, uEnc)
-            Dim uRes As String = uWebRdr.ReadToEnd()
-            uWebRdr.Close()
-            uWebRes.Close()
+                Dim uWebStream As Stream = uReq.GetRequestStream()
+                uWebStream.Write(uPostDataBytes, 0, uPostDataBytes.Length)
+                uWebStream.Close()
+                Dim uWebRes As Stream = uReq.GetResponse().GetResponseStream()
+                Dim uWebRdr As New System.IO.StreamReader(uWebRes, uEnc)
+                uRes = uWebRdr.ReadToEnd()
+                uWebRdr.Close()
+                uWebRes.Close()
+            Catch ex As Exception When TypeOf ex Is Net.WebException Or TypeOf ex Is UriFormatException
+                ' A network failure, an error status or a proxy address and port that make no URI
+                ' is shown in place of the translation, and the click or tick handler goes on.
+                TextBox2.Text = ex.Message
+                Exit Sub
+            End Try
             Dim uLen As Integer = Len(uRes)
             ' Both markers must match the page's HTML byte for byte. If the opening marker is
             ' missing, uP is 0 and TextBox2 keeps its old text without any error.

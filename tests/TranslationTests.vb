@@ -45,6 +45,14 @@ Public Class TranslationTests
         Pump(0.5)
         Assert.Equal(1, Seen("JE ""猫と犬"""))
 
+        ' With the service down, the failure shows in TextBox2 and the timer goes on.
+        Environment.SetEnvironmentVariable("TRANSLATE_URL", "http://127.0.0.1:1/")
+        Clipboard.SetText("hello")
+        Assert.True(Pump(10, Function() f.TextBox1.Text = "hello"))
+        Pump(0.5)
+        Assert.Contains("refused", f.TextBox2.Text)
+        Assert.True(f.Timer1.Enabled)
+
         f.ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.PerformClick()
         Assert.False(f.TextBox1.ReadOnly)
         Assert.False(f.Timer1.Enabled)
@@ -68,6 +76,15 @@ Public Class TranslationTests
         f.Button1.PerformClick()
         Assert.Equal("良い 犬", f.TextBox2.Text)
         Assert.True(Pump(5, Function() Seen("EJ ""good dog"" proxy user: alice") = 1))
+
+        ' A port that makes no address shows the failure in TextBox2.
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            dialog.ProxyPort.Text = "x"
+                                            dialog.OK_Button.PerformClick()
+                                        End Sub))
+        f.ﾌﾟﾛｸｼ設定ToolStripMenuItem.PerformClick()
+        f.Button1.PerformClick()
+        Assert.Contains("port", f.TextBox2.Text)
     End Sub
 
     <Fact>
