@@ -13,10 +13,13 @@ Public Class Form1
     '// フォームクロースイベント
     '//
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        SettingsCLS.Instance.Top = Me.Top
-        SettingsCLS.Instance.Left = Me.Left
-        SettingsCLS.Instance.Width = Me.Width
-        SettingsCLS.Instance.Height = Me.Height
+        ' Minimised to the tray (or maximised), the form's own bounds are not the ones to restore,
+        ' so its normal bounds are saved.
+        Dim uBounds As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+        SettingsCLS.Instance.Top = uBounds.Top
+        SettingsCLS.Instance.Left = uBounds.Left
+        SettingsCLS.Instance.Width = uBounds.Width
+        SettingsCLS.Instance.Height = uBounds.Height
         SettingsCLS.SaveToBinaryFile()
     End Sub
     '//

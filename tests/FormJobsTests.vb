@@ -32,6 +32,13 @@ Public Class FormJobsTests
         Assert.True(f.PopupTimeToolStripMenuItem2.Checked)
         Assert.False(f.PopupTimeToolStripMenuItem1.Checked)
         Assert.Equal(10, SettingsCLS.Instance.PopupTime)
+
+        ' Closed while hidden in the tray: the normal bounds are kept, not the minimised ones.
+        f.WindowState = FormWindowState.Minimized
+        Assert.True(Pump(5, Function() Not f.Visible))
+        f.Close()
+        f = StartForm1()
+        Assert.Equal(New Drawing.Rectangle(40, 50, 600, 400), f.Bounds)
     End Sub
 
     <Fact>
