@@ -107,7 +107,7 @@ Public Class Form1
             uSHash("rt") = ""
             uSHash("translatedText") = ""
             Dim uTime As Long = GetUnixTime(Date.Now) - onloadTime
-            onloadTime = uTime
+            onloadTime += uTime
             uSHash("tm") = uTime.ToString
             uSHash("tlt") = "english"
             uSHash("prtRt") = ""
@@ -161,8 +161,8 @@ Public Class Form1
                 Exit Sub
             End Try
             Dim uLen As Integer = Len(uRes)
-            ' Both markers must match the page's HTML byte for byte. If the opening marker is
-            ' missing, uP is 0 and TextBox2 keeps its old text without any error.
+            ' Both markers must match the page's HTML byte for byte. If either marker is missing,
+            ' TextBox2 keeps its old text without any error.
             Dim uSWStr As String = "<input type=""hidden"" name=""translatedText"" value="""
             Dim uEWStr As String = """ id=translatedText>"
             Dim uP As Integer = InStr(uRes, uSWStr)
@@ -171,10 +171,13 @@ Public Class Form1
                 ' marker, whatever length is asked for.
                 Dim uStr As String = Mid(uRes, uP + Len(uSWStr), uLen - uP + Len(uSWStr))
                 Dim uEP As Integer = InStr(uStr, uEWStr)
+                If uEP = 0 Then Exit Sub
                 uStr = Mid(uStr, 1, uEP - 1)
                 ' The page encodes line breaks in the attribute value as &#010;. They become CRLF
-                ' so the multiline TextBox shows them as breaks.
+                ' so the multiline TextBox shows them as breaks, and the other entities (&amp;,
+                ' &quot;, &#39; …) are decoded.
                 uStr = Replace(uStr, "&#010;", vbCrLf)
+                uStr = HttpUtility.HtmlDecode(uStr)
                 TextBox2.Text = uStr
                 ' When the form is hidden in the tray, the result pops up and Timer2 hides it
                 ' again after the popup time chosen in the menu, in seconds.

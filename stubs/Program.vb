@@ -2,9 +2,9 @@
 ' It listens on 127.0.0.1 at the port given on the command line, reads the form that WordTranslate
 ' posts (lp and originalText), translates from the word list words.txt beside it (EJ word by word,
 ' JE by longest match; unknown words pass through, line breaks stay) and answers a page holding
-' the result where WordTranslate looks for it. A request whose request line carries an absolute URL
-' came through a proxy: without a Proxy-Authorization header it is answered 407, with one it is
-' served. One line is printed for each request.
+' the result, HTML-encoded, where WordTranslate looks for it. A request whose request line carries
+' an absolute URL came through a proxy: without a Proxy-Authorization header it is answered 407,
+' with one it is served. One line is printed for each request.
 Imports System.Net
 Imports System.Net.Sockets
 
@@ -70,7 +70,7 @@ Module Program
 
         Dim direction = form("lp")
         Dim lines = form("originalText").Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
-        Dim result = String.Join("&#010;", lines.Select(Function(l) If(direction = "JE", JapaneseToEnglish(l), EnglishToJapanese(l))))
+        Dim result = String.Join("&#010;", lines.Select(Function(l) Escape(If(direction = "JE", JapaneseToEnglish(l), EnglishToJapanese(l)))))
         Console.WriteLine("{0} ""{1}""{2}", direction, String.Join("\n", lines), If(proxyUser = "", "", " proxy user: " & proxyUser))
         Answer(stream, "200 OK", "Content-Type: text/html; charset=utf-8",
                "<html><body><input type=""hidden"" name=""translatedText"" value=""" & result & """ id=translatedText></body></html>")
@@ -85,6 +85,11 @@ Module Program
         Dim data = Encoding.UTF8.GetBytes(text & vbCrLf & body)
         stream.Write(data, 0, data.Length)
     End Sub
+
+    ' As in an HTML attribute value: & < > " and ' become entities, all other text stays as it is.
+    Function Escape(text As String) As String
+        Return text.Replace("&", "&amp;").Replace("<", "&lt;").Replace(">", "&gt;").Replace("""", "&quot;").Replace("'", "&#39;")
+    End Function
 
     Function EnglishToJapanese(line As String) As String
         Return Text.RegularExpressions.Regex.Replace(line, "[A-Za-z]+",
