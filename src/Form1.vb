@@ -86,110 +86,108 @@ Public Class Form1
         Call WordTranslate(uTranType)
     End Sub
     Private Sub WordTranslate(uTranType As String)
-        With _Count
-            _Count += 1
-            '//
-            '// クリップボードが、空の場合,既に前回と同じクリップボード内容の場合は終了
-            '//
-            If ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.Checked Then
-                Dim uOldWord As String = Clipboard.GetText(TextDataFormat.UnicodeText)
-                If Len(uOldWord) = 0 Then Exit Sub
-                If StrComp(TextBox1.Text, uOldWord, CompareMethod.Text) = 0 Then Exit Sub
-                TextBox1.Text = uOldWord
+        _Count += 1
+        '//
+        '// クリップボードが、空の場合,既に前回と同じクリップボード内容の場合は終了
+        '//
+        If ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.Checked Then
+            Dim uOldWord As String = Clipboard.GetText(TextDataFormat.UnicodeText)
+            If Len(uOldWord) = 0 Then Exit Sub
+            If StrComp(TextBox1.Text, uOldWord, CompareMethod.Text) = 0 Then Exit Sub
+            TextBox1.Text = uOldWord
+        End If
+        ' An empty type means auto-detect. Both timer handlers pass "".
+        If uTranType = "" Then uTranType = TranslateModeCheck(TextBox1.Text)
+        Dim uEnc As System.Text.Encoding = System.Text.Encoding.UTF8
+        Dim uStrCode As String = ""
+        Dim uSHash As New Hashtable
+        uSHash("lp") = uTranType
+        uSHash("lpf") = ""
+        uSHash("rt") = ""
+        uSHash("translatedText") = ""
+        Dim uTime As Long = GetUnixTime(Date.Now) - onloadTime
+        onloadTime += uTime
+        uSHash("tm") = uTime.ToString
+        uSHash("tlt") = "english"
+        uSHash("prtRt") = ""
+        ' Only originalText is percent-encoded as UTF-8, which is why the body can go out as
+        ' ASCII. Every other value is sent raw, so it must stay ASCII and contain no & or =.
+        uSHash("originalText") = HttpUtility.UrlEncode(TextBox1.Text, uEnc)
+        uSHash("sentenceStyle") = "spoken"
+        uSHash("languagePairFin") = uTranType
+        uSHash("audioTextAreald") = "originalTextArea"
+        uSHash("maxLimit") = "500"
+        uSHash("languagePairFin") = uTranType
+        uSHash("audioTextAreald") = "originalTextArea"
+        uSHash("maxLimit") = "500"
+        uSHash("audioDownloadUrl") = "https://translate.weblio.jp/tts?query="
+        uSHash("spellCheckKey") = "SPELL_CHECK_KEY_PLACEHOLDER"
+        ' Hashtable has no fixed key order, so the field order in the body can vary. Every
+        ' pair ends in &, including the last.
+        For Each uKey As String In uSHash.Keys
+            uStrCode += String.Format("{0}={1}&", uKey, uSHash(uKey))
+        Next
+        Dim uPostDataBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(uStrCode)
+
+        '重要 TLS1.1以上を許可する(Winsock error対策)
+        Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
+        Dim uReq As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(If(Environment.GetEnvironmentVariable("TRANSLATE_URL"), "https://translate.weblio.jp/")), Net.HttpWebRequest)
+
+        Dim uRes As String
+        Try
+            If SettingsCLS.Instance.ProxyUse Then
+                Dim uWebProxy As New Net.WebProxy("http://" & SettingsCLS.Instance.ProxyAddr & ":" & SettingsCLS.Instance.ProxyPort)
+                uWebProxy.Credentials = New Net.NetworkCredential(SettingsCLS.Instance.ProxyUserID, SettingsCLS.Instance.ProxyPassword)
+                uReq.Proxy = uWebProxy
             End If
-            ' An empty type means auto-detect. Both timer handlers pass "".
-            If uTranType = "" Then uTranType = TranslateModeCheck(TextBox1.Text)
-            Dim uEnc As System.Text.Encoding = System.Text.Encoding.UTF8
-            Dim uStrCode As String = ""
-            Dim uSHash As New Hashtable
-            uSHash("lp") = uTranType
-            uSHash("lpf") = ""
-            uSHash("rt") = ""
-            uSHash("translatedText") = ""
-            Dim uTime As Long = GetUnixTime(Date.Now) - onloadTime
-            onloadTime += uTime
-            uSHash("tm") = uTime.ToString
-            uSHash("tlt") = "english"
-            uSHash("prtRt") = ""
-            ' Only originalText is percent-encoded as UTF-8, which is why the body can go out as
-            ' ASCII. Every other value is sent raw, so it must stay ASCII and contain no & or =.
-            uSHash("originalText") = HttpUtility.UrlEncode(TextBox1.Text, uEnc)
-            uSHash("sentenceStyle") = "spoken"
-            uSHash("languagePairFin") = uTranType
-            uSHash("audioTextAreald") = "originalTextArea"
-            uSHash("maxLimit") = "500"
-            uSHash("languagePairFin") = uTranType
-            uSHash("audioTextAreald") = "originalTextArea"
-            uSHash("maxLimit") = "500"
-            uSHash("audioDownloadUrl") = "https://translate.weblio.jp/tts?query="
-            uSHash("spellCheckKey") = "SPELL_CHECK_KEY_PLACEHOLDER"
-            ' Hashtable has no fixed key order, so the field order in the body can vary. Every
-            ' pair ends in &, including the last.
-            For Each uKey As String In uSHash.Keys
-                uStrCode += String.Format("{0}={1}&", uKey, uSHash(uKey))
-            Next
-            Dim uPostDataBytes As Byte() = System.Text.Encoding.ASCII.GetBytes(uStrCode)
+            uReq.Method = "POST"  'HTTP POST
+            uReq.ContentType = "application/x-www-form-urlencoded"
+            ' This must equal the byte count written to the request stream below.
+            uReq.ContentLength = CType(uPostDataBytes.Length, Long)
 
-            '重要 TLS1.1以上を許可する(Winsock error対策)
-            Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
-            Dim uReq As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(If(Environment.GetEnvironmentVariable("TRANSLATE_URL"), "https://translate.weblio.jp/")), Net.HttpWebRequest)
-
-            Dim uRes As String
-            Try
-                If SettingsCLS.Instance.ProxyUse Then
-                    Dim uWebProxy As New Net.WebProxy("http://" & SettingsCLS.Instance.ProxyAddr & ":" & SettingsCLS.Instance.ProxyPort)
-                    uWebProxy.Credentials = New Net.NetworkCredential(SettingsCLS.Instance.ProxyUserID, SettingsCLS.Instance.ProxyPassword)
-                    uReq.Proxy = uWebProxy
-                End If
-                uReq.Method = "POST"  'HTTP POST
-                uReq.ContentType = "application/x-www-form-urlencoded"
-                ' This must equal the byte count written to the request stream below.
-                uReq.ContentLength = CType(uPostDataBytes.Length, Long)
-
-                Dim uWebStream As Stream = uReq.GetRequestStream()
-                uWebStream.Write(uPostDataBytes, 0, uPostDataBytes.Length)
-                uWebStream.Close()
-                Dim uWebRes As Stream = uReq.GetResponse().GetResponseStream()
-                Dim uWebRdr As New System.IO.StreamReader(uWebRes, uEnc)
-                uRes = uWebRdr.ReadToEnd()
-                uWebRdr.Close()
-                uWebRes.Close()
-            Catch ex As Exception When TypeOf ex Is Net.WebException Or TypeOf ex Is UriFormatException
-                ' A network failure, an error status or a proxy address and port that make no URI
-                ' is shown in place of the translation, and the click or tick handler goes on.
-                TextBox2.Text = ex.Message
-                Exit Sub
-            End Try
-            Dim uLen As Integer = Len(uRes)
-            ' Both markers must match the page's HTML byte for byte. If either marker is missing,
-            ' TextBox2 keeps its old text without any error.
-            Dim uSWStr As String = "<input type=""hidden"" name=""translatedText"" value="""
-            Dim uEWStr As String = """ id=translatedText>"
-            Dim uP As Integer = InStr(uRes, uSWStr)
-            If uP > 0 Then
-                ' Mid stops at the end of the string, so this keeps everything after the opening
-                ' marker, whatever length is asked for.
-                Dim uStr As String = Mid(uRes, uP + Len(uSWStr), uLen - uP + Len(uSWStr))
-                Dim uEP As Integer = InStr(uStr, uEWStr)
-                If uEP = 0 Then Exit Sub
-                uStr = Mid(uStr, 1, uEP - 1)
-                ' The page encodes line breaks in the attribute value as &#010;. They become CRLF
-                ' so the multiline TextBox shows them as breaks, and the other entities (&amp;,
-                ' &quot;, &#39; …) are decoded.
-                uStr = Replace(uStr, "&#010;", vbCrLf)
-                uStr = HttpUtility.HtmlDecode(uStr)
-                TextBox2.Text = uStr
-                ' When the form is hidden in the tray, the result pops up and Timer2 hides it
-                ' again after the popup time chosen in the menu, in seconds.
-                If Me.Visible = False Then
-                    Me.TopMost = Me.TopMost
-                    Me.Visible = True
-                    Me.WindowState = FormWindowState.Normal
-                    Timer2.Interval = SettingsCLS.Instance.PopupTime * 1000
-                    Timer2.Start()
-                End If
+            Dim uWebStream As Stream = uReq.GetRequestStream()
+            uWebStream.Write(uPostDataBytes, 0, uPostDataBytes.Length)
+            uWebStream.Close()
+            Dim uWebRes As Stream = uReq.GetResponse().GetResponseStream()
+            Dim uWebRdr As New System.IO.StreamReader(uWebRes, uEnc)
+            uRes = uWebRdr.ReadToEnd()
+            uWebRdr.Close()
+            uWebRes.Close()
+        Catch ex As Exception When TypeOf ex Is Net.WebException Or TypeOf ex Is UriFormatException
+            ' A network failure, an error status or a proxy address and port that make no URI
+            ' is shown in place of the translation, and the click or tick handler goes on.
+            TextBox2.Text = ex.Message
+            Exit Sub
+        End Try
+        Dim uLen As Integer = Len(uRes)
+        ' Both markers must match the page's HTML byte for byte. If either marker is missing,
+        ' TextBox2 keeps its old text without any error.
+        Dim uSWStr As String = "<input type=""hidden"" name=""translatedText"" value="""
+        Dim uEWStr As String = """ id=translatedText>"
+        Dim uP As Integer = InStr(uRes, uSWStr)
+        If uP > 0 Then
+            ' Mid stops at the end of the string, so this keeps everything after the opening
+            ' marker, whatever length is asked for.
+            Dim uStr As String = Mid(uRes, uP + Len(uSWStr), uLen - uP + Len(uSWStr))
+            Dim uEP As Integer = InStr(uStr, uEWStr)
+            If uEP = 0 Then Exit Sub
+            uStr = Mid(uStr, 1, uEP - 1)
+            ' The page encodes line breaks in the attribute value as &#010;. They become CRLF
+            ' so the multiline TextBox shows them as breaks, and the other entities (&amp;,
+            ' &quot;, &#39; …) are decoded.
+            uStr = Replace(uStr, "&#010;", vbCrLf)
+            uStr = HttpUtility.HtmlDecode(uStr)
+            TextBox2.Text = uStr
+            ' When the form is hidden in the tray, the result pops up and Timer2 hides it
+            ' again after the popup time chosen in the menu, in seconds.
+            If Me.Visible = False Then
+                Me.TopMost = Me.TopMost
+                Me.Visible = True
+                Me.WindowState = FormWindowState.Normal
+                Timer2.Interval = SettingsCLS.Instance.PopupTime * 1000
+                Timer2.Start()
             End If
-        End With
+        End If
     End Sub
     Private Sub FontSizeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click, ToolStripMenuItem2.Click, ToolStripMenuItem3.Click, ToolStripMenuItem4.Click, ToolStripMenuItem5.Click
         Dim ClickItem As ToolStripMenuItem = DirectCast(sender, ToolStripMenuItem)
