@@ -117,9 +117,6 @@ Public Class Form1
         uSHash("languagePairFin") = uTranType
         uSHash("audioTextAreald") = "originalTextArea"
         uSHash("maxLimit") = "500"
-        uSHash("languagePairFin") = uTranType
-        uSHash("audioTextAreald") = "originalTextArea"
-        uSHash("maxLimit") = "500"
         uSHash("audioDownloadUrl") = "https://translate.weblio.jp/tts?query="
         uSHash("spellCheckKey") = "SPELL_CHECK_KEY_PLACEHOLDER"
         ' Hashtable has no fixed key order, so the field order in the body can vary. Every
@@ -143,7 +140,7 @@ Public Class Form1
             uReq.Method = "POST"  'HTTP POST
             uReq.ContentType = "application/x-www-form-urlencoded"
             ' This must equal the byte count written to the request stream below.
-            uReq.ContentLength = CType(uPostDataBytes.Length, Long)
+            uReq.ContentLength = uPostDataBytes.Length
 
             Dim uWebStream As Stream = uReq.GetRequestStream()
             uWebStream.Write(uPostDataBytes, 0, uPostDataBytes.Length)
