@@ -287,8 +287,7 @@ Public Class Form1
         End If
         ' The modifiers must match exactly, so an extra Shift or Ctrl blocks the shortcut.
         If SettingsCLS.Instance.ShoutCut_Cntl = bCntl And SettingsCLS.Instance.ShoutCut_Shift = bShift And bNon Then
-            Dim uType As String = ""
-            Call WordTranslate(uType)
+            Call WordTranslate("")
         End If
     End Sub
     ''' <summary>
@@ -311,8 +310,7 @@ Public Class Form1
     End Function
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        Dim uType As String = ""
-        WordTranslate(uType)
+        WordTranslate("")
     End Sub
 
     Private Sub カンパウェアToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles カンパウェアToolStripMenuItem.Click
