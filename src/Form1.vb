@@ -91,10 +91,10 @@ Public Class Form1
         '// クリップボードが、空の場合,既に前回と同じクリップボード内容の場合は終了
         '//
         If ｸﾘｯﾌﾟﾎﾞｰﾄﾞ翻訳を利用するToolStripMenuItem.Checked Then
-            Dim uOldWord As String = Clipboard.GetText(TextDataFormat.UnicodeText)
-            If Len(uOldWord) = 0 Then Exit Sub
-            If StrComp(TextBox1.Text, uOldWord, CompareMethod.Text) = 0 Then Exit Sub
-            TextBox1.Text = uOldWord
+            Dim uClipText As String = Clipboard.GetText(TextDataFormat.UnicodeText)
+            If Len(uClipText) = 0 Then Exit Sub
+            If StrComp(TextBox1.Text, uClipText, CompareMethod.Text) = 0 Then Exit Sub
+            TextBox1.Text = uClipText
         End If
         ' An empty type means auto-detect. Both timer handlers pass "".
         If uTranType = "" Then uTranType = TranslateModeCheck(TextBox1.Text)
@@ -250,12 +250,12 @@ Public Class Form1
         TextBox2.Text = ""
     End Sub
 
-    Private Sub 秒ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PopupTimeToolStripMenuItem1.Click, PopupTimeToolStripMenuItem2.Click
+    Private Sub PopupTimeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PopupTimeToolStripMenuItem1.Click, PopupTimeToolStripMenuItem2.Click
         PopupTimeToolStripMenuItem1.Checked = False
         PopupTimeToolStripMenuItem2.Checked = False
-        Dim uP As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
-        uP.Checked = True
-        SettingsCLS.Instance.PopupTime = CInt(uP.Tag)
+        Dim ClickItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
+        ClickItem.Checked = True
+        SettingsCLS.Instance.PopupTime = CInt(ClickItem.Tag)
     End Sub
 
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
@@ -276,17 +276,17 @@ Public Class Form1
     Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         Dim bCntl As Boolean = False
         Dim bShift As Boolean = False
-        Dim bNon As Boolean = False
+        Dim bKey As Boolean = False
         ' A negative result means the key is down now. Only the left Shift and Ctrl keys are read.
         If GetAsyncKeyState(Keys.LShiftKey) < 0 Then bShift = True
         If GetAsyncKeyState(Keys.LControlKey) < 0 Then bCntl = True
         If SettingsCLS.Instance.ShoutCut_Key <> "" Then
             ' The first character's code is used as the virtual-key code. That matches for
             ' uppercase letters and digits.
-            If GetAsyncKeyState(Asc(SettingsCLS.Instance.ShoutCut_Key)) < 0 Then bNon = True
+            If GetAsyncKeyState(Asc(SettingsCLS.Instance.ShoutCut_Key)) < 0 Then bKey = True
         End If
         ' The modifiers must match exactly, so an extra Shift or Ctrl blocks the shortcut.
-        If SettingsCLS.Instance.ShoutCut_Cntl = bCntl And SettingsCLS.Instance.ShoutCut_Shift = bShift And bNon Then
+        If SettingsCLS.Instance.ShoutCut_Cntl = bCntl And SettingsCLS.Instance.ShoutCut_Shift = bShift And bKey Then
             Call WordTranslate("")
         End If
     End Sub
